@@ -2,10 +2,10 @@
 
 ' Each test starts the program as Sub Main does, against the stand-in's devices.txt, but shows
 ' frmMain rather than running it: closing it would end the test run (job 9 has its own test).
-Public Class JobTests
-    Private ReadOnly frm As frmMain
+Public MustInherit Class StartedProgram
+    Protected ReadOnly frm As frmMain
 
-    Public Sub New()
+    Protected Sub New()
         Connect()
         ' A new program starts unfrozen; a failed freeze test must not carry over.
         FreezeEvents = False
@@ -13,18 +13,22 @@ Public Class JobTests
         frm.Show()
     End Sub
 
-    Private Shared Function Items(ByVal list As Object) As String()
+    Protected Shared Function Items(ByVal list As Object) As String()
         Return CType(list.Items, IList).Cast(Of Object).Select(Function(x) x.ToString).ToArray
     End Function
 
-    Private Shared Function LastLine(ByVal list As ListBox) As String
+    Protected Shared Function LastLine(ByVal list As ListBox) As String
         Return Items(list).Last
     End Function
 
     ' Raises an event that only a user's gesture raises, such as a double-click.
-    Private Shared Sub Fire(ByVal target As Control, ByVal onEvent As String)
+    Protected Shared Sub Fire(ByVal target As Control, ByVal onEvent As String)
         target.GetType.GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {EventArgs.Empty})
     End Sub
+End Class
+
+Public Class JobTests
+    Inherits StartedProgram
 
     <Fact>
     Public Sub Start_ListsEachLocationOnceAndShowsTheFirstDevice()

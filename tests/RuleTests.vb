@@ -1,12 +1,6 @@
-' The rules that the device details rest on, through the program's own start as in JobTests.
+' The rules that the device details rest on.
 Public Class RuleTests
-    Private ReadOnly frm As frmMain
-
-    Public Sub New()
-        Connect()
-        frm = New frmMain()
-        frm.Show()
-    End Sub
+    Inherits StartedProgram
 
     <Theory>
     <InlineData(&H5, "0x000005", "PresetDim lbl004")>
@@ -27,7 +21,7 @@ Public Class RuleTests
         hs.GetDeviceByRef(101).values = "Off" & Chr(2) & "0" & Chr(1) & "Broken" & Chr(1) &
                                         "Twice" & Chr(2) & "1" & Chr(2) & "2" & Chr(1) & "On" & Chr(2) & "40"
         hs.Apply("value A1 0")
-        Assert.Equal({"0: Off", "40: On"}, frm.lstValues.Items.Cast(Of String).ToArray)
+        Assert.Equal({"0: Off", "40: On"}, Items(frm.lstValues))
         Assert.Equal("0 (Off)", frm.lblValue.Text)
         Assert.True(frm.lstValues.Visible)
     End Sub
