@@ -71,20 +71,20 @@ Public Class Server
         Dim dv As Device
         Select Case words(0)
             Case "value"
-                dv = Known(GetDeviceRef(words(1)), words(1))
+                dv = Known(ByCode(words(1)), words(1))
                 Dim old As Integer = dv.value
                 dv.SetValue(CInt(words(2)))
                 App.Raise(New Object() {1024, dv.dc, dv.hc, dv.value, old})
             Case "string"
-                dv = Known(GetDeviceRef(words(1)), words(1))
+                dv = Known(ByCode(words(1)), words(1))
                 dv.devString = words(2)
                 App.Raise(New Object() {64, dv.hc & dv.dc, dv.devString})
             Case "status"
-                dv = Known(GetDeviceRef(words(1)), words(1))
+                dv = Known(ByCode(words(1)), words(1))
                 dv.status = CInt(words(2))
                 App.Raise(New Object() {2048, dv.dc, dv.hc, dv.status, 0, 0})
             Case "zwave"
-                dv = Known(CInt(words(1)), words(1))
+                dv = Known(GetDeviceByRef(CInt(words(1))), words(1))
                 dv.SetValue(CInt(words(2)))
                 App.Raise(New Object() {512, dv.ref, dv.value})
             Case "log"
@@ -94,9 +94,9 @@ Public Class Server
         End Select
     End Sub
 
-    Private Function Known(ByVal ref As Integer, ByVal name As String) As Device
-        Known = GetDeviceByRef(ref)
-        If Known Is Nothing Then Throw New ArgumentException("unknown device " & name)
+    Private Shared Function Known(ByVal dv As Device, ByVal name As String) As Device
+        If dv Is Nothing Then Throw New ArgumentException("unknown device " & name)
+        Return dv
     End Function
 
     Public Function GetDeviceEnumerator() As DeviceEnumerator
