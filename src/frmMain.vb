@@ -251,16 +251,15 @@ Public Class frmMain
 
         Dim misc As Long = aDevice.misc
 
-        ' Pads to at least six hex digits, then keeps only the last five once the text passes
-        ' seven characters. &H5 shows as 0x000005, &H1010 as 0x01010 and &H123456 as 0x23456.
-        lblMisc.Text = "00000" & Hex(misc)
+        ' Pads to five hex digits, as the labels below are named, and keeps every digit beyond.
+        ' &H5 shows as 0x00005, &H1010 as 0x01010 and &H123456 as 0x123456.
+        lblMisc.Text = Hex(misc).PadLeft(5, "0"c)
 
-        If lblMisc.Text.Length > 7 Then lblMisc.Text = lblMisc.Text.Substring(lblMisc.Text.Length - 5)
         lblMisc.Text = "0x" & lblMisc.Text
         ' A label is bold exactly when its bit in misc is set. A nonzero And result converts to
         ' True.
-        Dim BoldLabel As Font = New Font(PresetDim.Font, FontStyle.Bold)
-        Dim RegularLbl As Font = New Font(PresetDim.Font, FontStyle.Regular)
+        Static BoldLabel As Font = New Font(PresetDim.Font, FontStyle.Bold)
+        Static RegularLbl As Font = New Font(PresetDim.Font, FontStyle.Regular)
 
         If (misc And &H1) Then
             PresetDim.Font = BoldLabel

@@ -51,7 +51,7 @@ Public Class JobTests
         Assert.Equal("0 (Off)", frm.lblValue.Text)
         Assert.Equal({"0: Off", "100: On"}, Items(frm.lstValues))
         Assert.Equal("FALSE", frm.Dimable.Text)
-        Assert.Equal("0x000005", frm.lblMisc.Text)
+        Assert.Equal("0x00005", frm.lblMisc.Text)
         Assert.Matches("^\d\d/\d\d/\d\d \d\d:\d\d[AP] \(0 mins\.\)$", frm.lblLastChange.Text)
         Assert.Equal("Edition: Stand-in", Items(frm.lstSystem).First)
         Assert.StartsWith("velnoZo Version ", LastLine(frm.lstSystem))

@@ -3,9 +3,9 @@ Public Class RuleTests
     Inherits StartedProgram
 
     <Theory>
-    <InlineData(&H5, "0x000005", "PresetDim lbl004")>
+    <InlineData(&H5, "0x00005", "PresetDim lbl004")>
     <InlineData(&H1010, "0x01010", "StatusOnly lbl01000")>
-    <InlineData(&H123456, "0x23456", "ExtendedDim lbl004 StatusOnly Thermostat lbl00400 lbl01000 OtherDirectLevelDimming lbl20000")>
+    <InlineData(&H123456, "0x123456", "ExtendedDim lbl004 StatusOnly Thermostat lbl00400 lbl01000 OtherDirectLevelDimming lbl20000")>
     <InlineData(&H8000, "0x08000", "ValueChangeCausesSetio")>
     Public Sub Misc_ShowsItsHexAndBoldsTheLabelOfEachSetBit(ByVal misc As Integer, ByVal text As String, ByVal bold As String)
         hs.GetDeviceByRef(101).misc = misc
