@@ -9,7 +9,7 @@ Public Class frmMain
         End
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Created over lstChanges at the same place and size; btnListbox shows one of the two at a
         ' time.
         lstLog = New ListBox()
