@@ -154,12 +154,11 @@ Public Class frmMain
         Dim Location As String
         Dim device As HsDevice
         Dim dv As Object
-        Dim allBrandNew As Boolean
+        Dim isNewLocation As Boolean
         Dim i As Integer
         Dim aFrm As New frmGetAllDevices
         aFrm.Show()
         Dim DEnum As Object
-        Dim CountChanged As Boolean
         ' If the device count changes mid-walk, the inner loop stops and the whole enumeration
         ' restarts with HsDevicesList cleared.
         Do
@@ -170,18 +169,17 @@ Public Class frmMain
 
                 dv = DEnum.GetNext
                 Location = dv.location
-                allBrandNew = True
+                isNewLocation = True
                 ' AllLocations is not cleared on a restart, but this search adds each location
                 ' only once, in first-seen order.
                 For i = 0 To AllLocations.Count - 1
-                    CountChanged = (AllLocations(i) = Location)
-                    If CountChanged Then
-                        allBrandNew = False
+                    If AllLocations(i) = Location Then
+                        isNewLocation = False
                         Exit For
                     End If
 
                 Next i
-                If allBrandNew Then AllLocations.Add(Location)
+                If isNewLocation Then AllLocations.Add(Location)
                 device = New HsDevice((dv.hc.Trim & dv.dc.Trim), dv.location, dv.Name)
 
                 HsDevicesList.Add(device)
