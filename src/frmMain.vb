@@ -256,118 +256,118 @@ Public Class frmMain
         lblMisc.Text = "0x" & lblMisc.Text
         ' A label is bold exactly when its bit in misc is set. A nonzero And result converts to
         ' True.
-        Static BoldLabel As Font = New Font(PresetDim.Font, FontStyle.Bold)
-        Static RegularLbl As Font = New Font(PresetDim.Font, FontStyle.Regular)
+        Static BoldFont As Font = New Font(PresetDim.Font, FontStyle.Bold)
+        Static RegularFont As Font = New Font(PresetDim.Font, FontStyle.Regular)
 
         If (misc And &H1) Then
-            PresetDim.Font = BoldLabel
+            PresetDim.Font = BoldFont
         Else
-            PresetDim.Font = RegularLbl
+            PresetDim.Font = RegularFont
         End If
 
         If (misc And &H2) Then
-            ExtendedDim.Font = BoldLabel
+            ExtendedDim.Font = BoldFont
         Else
-            ExtendedDim.Font = RegularLbl
+            ExtendedDim.Font = RegularFont
         End If
 
         If (misc And &H4) Then
-            lbl004.Font = BoldLabel
+            lbl004.Font = BoldFont
         Else
-            lbl004.Font = RegularLbl
+            lbl004.Font = RegularFont
         End If
 
         If (misc And &H8) Then
-            lbl008.Font = BoldLabel
+            lbl008.Font = BoldFont
         Else
-            lbl008.Font = RegularLbl
+            lbl008.Font = RegularFont
         End If
 
         If (misc And &H10) Then
-            StatusOnly.Font = BoldLabel
+            StatusOnly.Font = BoldFont
         Else
-            StatusOnly.Font = RegularLbl
+            StatusOnly.Font = RegularFont
         End If
 
         If (misc And &H20) Then
-            lbl00020.Font = BoldLabel
+            lbl00020.Font = BoldFont
         Else
-            lbl00020.Font = RegularLbl
+            lbl00020.Font = RegularFont
         End If
 
         If (misc And &H40) Then
-            Thermostat.Font = BoldLabel
+            Thermostat.Font = BoldFont
         Else
-            Thermostat.Font = RegularLbl
+            Thermostat.Font = RegularFont
         End If
 
         If (misc And &H80) Then
-            lbl00080.Font = BoldLabel
+            lbl00080.Font = BoldFont
         Else
-            lbl00080.Font = RegularLbl
+            lbl00080.Font = RegularFont
         End If
 
         If (misc And &H100) Then
-            ValueNamesSelectable.Font = BoldLabel
+            ValueNamesSelectable.Font = BoldFont
         Else
-            ValueNamesSelectable.Font = RegularLbl
+            ValueNamesSelectable.Font = RegularFont
         End If
 
         If (misc And &H200) Then
-            lbl00200.Font = BoldLabel
+            lbl00200.Font = BoldFont
         Else
-            lbl00200.Font = RegularLbl
+            lbl00200.Font = RegularFont
         End If
 
         If (misc And &H400) Then
-            lbl00400.Font = BoldLabel
+            lbl00400.Font = BoldFont
         Else
-            lbl00400.Font = RegularLbl
+            lbl00400.Font = RegularFont
         End If
 
         If (misc And &H800) Then
-            ComposePresetDim.Font = BoldLabel
+            ComposePresetDim.Font = BoldFont
         Else
-            ComposePresetDim.Font = RegularLbl
+            ComposePresetDim.Font = RegularFont
         End If
 
         If (misc And &H1000) Then
-            lbl01000.Font = BoldLabel
+            lbl01000.Font = BoldFont
         Else
-            lbl01000.Font = RegularLbl
+            lbl01000.Font = RegularFont
         End If
 
 
         If (misc And &H2000) Then
-            OtherDirectLevelDimming.Font = BoldLabel
+            OtherDirectLevelDimming.Font = BoldFont
         Else
-            OtherDirectLevelDimming.Font = RegularLbl
+            OtherDirectLevelDimming.Font = RegularFont
         End If
 
         If (misc And &H4000) Then
-            StatusChangeCausesSetio.Font = BoldLabel
+            StatusChangeCausesSetio.Font = BoldFont
         Else
-            StatusChangeCausesSetio.Font = RegularLbl
+            StatusChangeCausesSetio.Font = RegularFont
         End If
 
         ' The L suffix keeps this mask positive. A bare &H8000 is the Integer -32768, which widens
         ' to &HFFFFFFFFFFFF8000 against a Long and would also match every higher bit.
         If (misc And &H8000L) Then
-            ValueChangeCausesSetio.Font = BoldLabel
+            ValueChangeCausesSetio.Font = BoldFont
         Else
-            ValueChangeCausesSetio.Font = RegularLbl
+            ValueChangeCausesSetio.Font = RegularFont
         End If
 
         If (misc And &H10000) Then
-            lbl10000.Font = BoldLabel
+            lbl10000.Font = BoldFont
         Else
-            lbl10000.Font = RegularLbl
+            lbl10000.Font = RegularFont
         End If
 
         If (misc And &H20000) Then
-            lbl20000.Font = BoldLabel
+            lbl20000.Font = BoldFont
         Else
-            lbl20000.Font = RegularLbl
+            lbl20000.Font = RegularFont
         End If
 
         ' Uses thousands separators, so 1234 appears as "1,234 mins.".
