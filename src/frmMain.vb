@@ -393,14 +393,14 @@ Public Class frmMain
         Try
             Dim tLB As ListBox = DirectCast(sender, ListBox)
             ' Lines from UpdateDevices look like "mm:ss (code): ...", so the code is the text
-            ' between the first "(" and the next ")". Starting that search at item + 2 takes at
+            ' between the first "(" and the next ")". Starting that search at openParen + 2 takes at
             ' least one character: "32:07 (A1): Old Value=5" gives A1. Any failure, such as no
             ' selection, is logged rather than raised.
             Dim s As String = tLB.Items(tLB.SelectedIndex)
-            Dim item As Integer = s.IndexOf("(")
-            Dim item2 As Integer = s.IndexOf(")", item + 2)
-            Dim s2 As String = s.Substring(item + 1, item2 - item - 1)
-            Dim aRef As Integer = hs.GetDeviceRef(s2)
+            Dim openParen As Integer = s.IndexOf("(")
+            Dim closeParen As Integer = s.IndexOf(")", openParen + 2)
+            Dim code As String = s.Substring(openParen + 1, closeParen - openParen - 1)
+            Dim aRef As Integer = hs.GetDeviceRef(code)
             Dim dev As Object = hs.GetDeviceByRef(aRef)
 
             'Update Device
@@ -457,10 +457,10 @@ Public Class frmMain
         Try
             Dim tLB As ListBox = DirectCast(sender, ListBox)
             Dim s As String = tLB.Items(tLB.SelectedIndex)
-            Dim item As Integer = s.IndexOf("(")
-            Dim item2 As Integer = s.IndexOf(")", item + 2)
-            Dim s2 As String = s.Substring(item + 1, item2 - item - 1)
-            Dim aRef As Integer = hs.GetDeviceRef(s2)
+            Dim openParen As Integer = s.IndexOf("(")
+            Dim closeParen As Integer = s.IndexOf(")", openParen + 2)
+            Dim code As String = s.Substring(openParen + 1, closeParen - openParen - 1)
+            Dim aRef As Integer = hs.GetDeviceRef(code)
             Dim dev As Object = hs.GetDeviceByRef(aRef)
             lblDeviceName.Text = dev.location & " " & dev.Name
         Catch ex As Exception
