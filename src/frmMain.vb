@@ -251,9 +251,7 @@ Public Class frmMain
 
         ' Pads to five hex digits, as the labels below are named, and keeps every digit beyond.
         ' &H5 shows as 0x00005, &H1010 as 0x01010 and &H123456 as 0x123456.
-        lblMisc.Text = Hex(misc).PadLeft(5, "0"c)
-
-        lblMisc.Text = "0x" & lblMisc.Text
+        lblMisc.Text = "0x" & Hex(misc).PadLeft(5, "0"c)
         ' A label is bold exactly when its bit in misc is set. A nonzero And result converts to
         ' True.
         Static BoldFont As Font = New Font(PresetDim.Font, FontStyle.Bold)
