@@ -63,9 +63,8 @@ Public Class frmMain
         Select Case CInt(parms(0))
             Case 2 'Log event
                 tDate = parms(1)
-                DeviceCode = parms(2).ToString
                 ' Uses a 12-hour clock with a one-letter A or P marker.
-                lstLog.Items.Add(Format(tDate, "MM/dd/yy hh:mmt") & " | " & DeviceCode & " | " & parms(3).ToString)
+                lstLog.Items.Add(Format(tDate, "MM/dd/yy hh:mmt") & " | " & parms(2).ToString & " | " & parms(3).ToString)
                 ' Freeze only stops the jump to the newest line; items are still appended.
                 If Not FreezeEvents Then
                     lstLog.SelectedIndex = lstLog.Items.Count - 1
