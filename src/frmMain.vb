@@ -347,8 +347,7 @@ Public Class frmMain
             StatusChangeCausesSetio.Font = RegularFont
         End If
 
-        ' The L suffix keeps this mask positive. A bare &H8000 is the Integer -32768, which widens
-        ' to &HFFFFFFFFFFFF8000 against a Long and would also match every higher bit.
+        ' The L makes this mask a Long like misc; a bare &H8000 is the same positive 32768.
         If (misc And &H8000L) Then
             ValueChangeCausesSetio.Font = BoldFont
         Else
