@@ -1,4 +1,3 @@
-Imports System.Windows.Forms.PictureBox
 Imports System.Drawing
 Imports Scheduler
 
