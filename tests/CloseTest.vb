@@ -1,4 +1,4 @@
-' Job 9: the built program, run as a process of its own, ends when its window is closed. The
+' The built program, run as a process of its own, ends when its window is closed. The
 ' window is closed as a window manager would: X's WM_DELETE_WINDOW message sent to it.
 Public Class CloseTest
     Private Declare Function XOpenDisplay Lib "libX11.so.6" (ByVal name As IntPtr) As IntPtr

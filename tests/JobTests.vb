@@ -1,7 +1,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Each test starts the program as Sub Main does, against the stand-in's devices.txt, but shows
-' frmMain rather than running it: closing it would end the test run (job 9 has its own test).
+' frmMain rather than running it: closing it would end the test run (CloseTest covers that).
 Public MustInherit Class StartedProgram
     Protected ReadOnly frm As frmMain
 
