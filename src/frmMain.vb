@@ -128,7 +128,7 @@ Public Class frmMain
     ''' Type, 3 Selected Device. Comparisons are trimmed and case-insensitive. Any other index
     ''' reaches End Function and returns False.
     ''' </summary>
-    Private Function ShowIt(ByVal dc As String) As Boolean
+    Private Function ShowIt(ByVal code As String) As Boolean
 
 
         Select Case FilterDevices
@@ -137,11 +137,11 @@ Public Class frmMain
             Case 1
                 ' Compares against what is on screen now, so the filter follows the location combo
                 ' and the type label set by UpdateDeviceDisplay.
-                Return (cboLocations.Text.ToUpper.Trim = hs.GetDeviceByRef(hs.GetDeviceRef(dc)).location.Trim.ToUpper)
+                Return (cboLocations.Text.ToUpper.Trim = hs.GetDeviceByRef(hs.GetDeviceRef(code)).location.Trim.ToUpper)
             Case 2
-                Return (lblDeviceType.Text.ToUpper.Trim = hs.GetDeviceByRef(hs.GetDeviceRef(dc)).dev_type_string.Trim.ToUpper)
+                Return (lblDeviceType.Text.ToUpper.Trim = hs.GetDeviceByRef(hs.GetDeviceRef(code)).dev_type_string.Trim.ToUpper)
             Case 3
-                Return (lblDeviceCode.Text.ToUpper.Trim = dc.ToUpper.Trim)
+                Return (lblDeviceCode.Text.ToUpper.Trim = code.ToUpper.Trim)
             Case Else
 
         End Select
